@@ -1,0 +1,174 @@
+Partial Public Class Form1
+    Inherits Form
+
+    Private Sub RunAdRemovalFlow()
+        Dim buildText As String
+        Dim firstAnswer As DialogResult
+        Dim secondAnswer As DialogResult
+
+        ' The not-found box is cleared first, so text left by an earlier run cannot match the
+        ' check made after ProcessUrl.
+        SetTextBoxText(GetTextBoxNotFound(Me), "")
+        SetLabelText(GetLabelBuild(Me), "")
+
+        ' The first radio button reads the build from the registry. The second uses whatever
+        ' build is already typed in the text box.
+        If GetRadioButtonChecked(GetRadioButton1(Me)) Then
+            SetTextBoxText(GetTextBoxBuild(Me), "")
+            buildText = CStr(My.Computer.Registry.GetValue(StringTable.Decoder.GetString(4816), StringTable.Decoder.GetString(4888), Nothing))
+            SetLabelText(GetLabelBuild(Me), buildText)
+            SetTextBoxText(GetTextBoxBuild(Me), buildText)
+
+            ' The text box is tested rather than buildText. Setting it from a Nothing value
+            ' leaves it empty, and that shows the warning.
+            If IsNullOrEmptyString(GetTextBoxText(GetTextBoxBuild(Me))) Then
+                MessageBox.Show(StringTable.Decoder.GetString(4910), StringTable.Decoder.GetString(5044), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+            Else
+                SetControlEnabled(GetTextBoxBuild(Me), True)
+                ProcessUrl(Me, GetTextBoxText(GetTextBoxBuild(Me)))
+
+                ' A match in the not-found box after ProcessUrl marks the build as
+                ' unsupported. In that case the start prompt is never shown.
+                If StringContains(GetTextBoxText(GetTextBoxNotFound(Me)), StringTable.Decoder.GetString(5080)) Then
+                    MessageBox.Show(StringTable.Decoder.GetString(5094), StringTable.Decoder.GetString(5304), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Else
+                    SetControlEnabled(GetButtonStart(Me), True)
+                    firstAnswer = MessageBox.Show(StringTable.Decoder.GetString(4600) & GetTextBoxText(GetTextBoxBuild(Me)) & StringTable.Decoder.GetString(4692), StringTable.Decoder.GetString(4750), MessageBoxButtons.OKCancel, MessageBoxIcon.Asterisk)
+
+                    ' Closing the dialog also returns Cancel, so only an explicit OK runs the
+                    ' action.
+                    If firstAnswer = DialogResult.Cancel Then
+                        Exit Sub
+                    ElseIf firstAnswer = DialogResult.OK Then
+                        InvokeFormActionOne(Me)
+                    End If
+                End If
+            End If
+        ElseIf GetRadioButtonChecked(GetRadioButton2(Me)) Then
+            ' Here the build comes only from the text box, so an empty box stops the flow
+            ' before ProcessUrl.
+            If IsNullOrEmptyString(GetTextBoxText(GetTextBoxBuild(Me))) Then
+                MsgBox(StringTable.Decoder.GetString(5364), MsgBoxStyle.OkOnly, Nothing)
+            Else
+                ProcessUrl(Me, GetTextBoxText(GetTextBoxBuild(Me)))
+
+                If StringContains(GetTextBoxText(GetTextBoxNotFound(Me)), StringTable.Decoder.GetString(5080)) Then
+                    MessageBox.Show(StringTable.Decoder.GetString(5526) & GetTextBoxText(GetTextBoxBuild(Me)) & StringTable.Decoder.GetString(5596), StringTable.Decoder.GetString(5666), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Else
+                    SetLabelText(GetLabelBuild(Me), GetTextBoxText(GetTextBoxBuild(Me)))
+                    secondAnswer = MessageBox.Show(StringTable.Decoder.GetString(4600) & GetTextBoxText(GetTextBoxBuild(Me)) & StringTable.Decoder.GetString(4692), StringTable.Decoder.GetString(4750), MessageBoxButtons.OKCancel, MessageBoxIcon.Asterisk)
+
+                    If secondAnswer = DialogResult.Cancel Then
+                        Exit Sub
+                    ElseIf secondAnswer = DialogResult.OK Then
+                        InvokeFormActionOne(Me)
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' This starts the periodic routine and disables Submit and Start, so the routine cannot be
+    ''' started again while it runs. RefreshButtonStates undoes each step.
+    ''' </summary>
+    Private Sub UpdateControlStates()
+        SetTimerEnabled(GetFilterState(Me), True)
+        StartTimer(GetFilterState(Me))
+        SetControlEnabled(GetButtonSubmit(Me), False)
+        SetControlEnabled(GetButtonStart(Me), False)
+        SetButtonText(GetButtonStart(Me), StringTable.Decoder.GetString(5728))
+    End Sub
+
+    Private Sub RefreshButtonStates()
+        SetTimerEnabled(GetFilterState(Me), False)
+        StopTimer(GetFilterState(Me))
+        SetControlEnabled(GetButtonSubmit(Me), True)
+        SetControlEnabled(GetButtonStart(Me), True)
+        SetButtonText(GetButtonStart(Me), StringTable.Decoder.GetString(538))
+    End Sub
+
+    Private Sub OnCheckClick(sender As Object, e As EventArgs)
+        ' Action one is refused while the timer runs.
+        If IsTimerEnabled(GetFilterState(Me)) Then
+            MsgBox(StringTable.Decoder.GetString(5748), MsgBoxStyle.OkOnly, Nothing)
+        Else
+            InvokeFormActionOne(Me)
+        End If
+    End Sub
+
+    Private Sub OnSettingsClick(sender As Object, e As EventArgs)
+        ' This path is only allowed while the timer runs. After action two, the inputs are
+        ' enabled again so a new build can be entered.
+        If Not IsTimerEnabled(GetFilterState(Me)) Then
+            MsgBox(StringTable.Decoder.GetString(5812), MsgBoxStyle.OkOnly, Nothing)
+        Else
+            InvokeFormActionTwo(Me)
+            SetControlEnabled(GetRadioButton1(Me), True)
+            SetControlEnabled(GetRadioButton2(Me), True)
+            SetControlEnabled(GetTextBoxBuild(Me), True)
+            SetControlEnabled(GetButtonSubmit(Me), True)
+            MsgBox(StringTable.Decoder.GetString(5868), MsgBoxStyle.OkOnly, Nothing)
+        End If
+    End Sub
+
+    Private Sub OnRemoveAdsClick(sender As Object, e As EventArgs)
+        Dim buildText As String
+        Dim updateAnswer As DialogResult
+        Dim startAnswer As DialogResult
+
+        buildText = CStr(My.Computer.Registry.GetValue(StringTable.Decoder.GetString(4816), StringTable.Decoder.GetString(4888), Nothing))
+        SetLabelText(GetLabelBuild(Me), buildText)
+        SetTextBoxText(GetTextBoxBuild(Me), buildText)
+
+        ' In VB, comparing a String with "=" treats Nothing and "" as equal, so both a missing
+        ' registry value and an empty one take this branch.
+        If buildText = Nothing Then
+            SetControlEnabled(GetTextBoxBuild(Me), False)
+            SetControlEnabled(GetButtonStart(Me), False)
+            SetControlEnabled(GetButtonSubmit(Me), False)
+            SetControlEnabled(GetButtonStop(Me), False)
+            MsgBox(StringTable.Decoder.GetString(5928), MsgBoxStyle.Exclamation, Nothing)
+            SetRadioChecked(GetRadioButton1(Me), True)
+        ElseIf buildText <> Nothing Then
+            SetLabelText(GetLabelBuild(Me), buildText)
+            SetTextBoxText(GetTextBoxBuild(Me), buildText)
+            ProcessUrl(Me, GetTextBoxText(GetTextBoxBuild(Me)))
+
+            If StringContains(GetTextBoxText(GetTextBoxNotFound(Me)), StringTable.Decoder.GetString(5080)) Then
+                updateAnswer = MessageBox.Show(StringTable.Decoder.GetString(6162), StringTable.Decoder.GetString(6576), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+
+                ' Both answers end in the same re-enabling of the controls below. Yes only
+                ' adds starting the process.
+                If updateAnswer = DialogResult.No Then
+                ElseIf updateAnswer = DialogResult.Yes Then
+                    StartProcess(StringTable.Decoder.GetString(6628))
+                End If
+
+                SetControlEnabled(GetTextBoxBuild(Me), True)
+                SetControlEnabled(GetButtonStart(Me), True)
+                SetControlEnabled(GetButtonSubmit(Me), True)
+                SetControlEnabled(GetRadioButton2(Me), True)
+                ' Selecting the first radio button resets the source to the registry for the
+                ' next run.
+                SetRadioChecked(GetRadioButton1(Me), True)
+            Else
+                SetLabelText(GetLabelBuild(Me), buildText)
+                SetTextBoxText(GetTextBoxBuild(Me), buildText)
+                startAnswer = MessageBox.Show(StringTable.Decoder.GetString(6702) & GetTextBoxText(GetTextBoxBuild(Me)) & StringTable.Decoder.GetString(4692), StringTable.Decoder.GetString(4750), MessageBoxButtons.OKCancel, MessageBoxIcon.Asterisk)
+
+                If startAnswer = DialogResult.Cancel Then
+                ElseIf startAnswer = DialogResult.OK Then
+                    InvokeFormActionOne(Me)
+                End If
+
+                ' The controls are enabled whether the start prompt was accepted or cancelled.
+                SetControlEnabled(GetTextBoxBuild(Me), True)
+                SetControlEnabled(GetButtonStart(Me), True)
+                SetControlEnabled(GetButtonSubmit(Me), True)
+                SetControlEnabled(GetRadioButton2(Me), True)
+                SetRadioChecked(GetRadioButton1(Me), True)
+            End If
+        End If
+    End Sub
+End Class

@@ -1,0 +1,63 @@
+Option Strict On
+Option Explicit On
+
+Imports System
+
+'''<summary>
+'''  A strongly-typed resource class, for looking up localized strings, etc.
+'''</summary>
+<Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
+ Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+ Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+Friend Module Resources2
+    
+    Private resourceMan As Global.System.Resources.ResourceManager
+    
+    Private resourceCulture As Global.System.Globalization.CultureInfo
+    
+    '''<summary>
+    '''  Returns the cached ResourceManager instance used by this class.
+    '''</summary>
+    <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Friend ReadOnly Property ResourceStore() As Global.System.Resources.ResourceManager
+        Get
+            If Object.ReferenceEquals(resourceMan, Nothing) Then
+                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("Ads_Killer.Resources", GetType(Resources2).Assembly)
+                resourceMan = temp
+            End If
+            Return resourceMan
+        End Get
+    End Property
+    
+    Friend Function GetCulture() As Global.System.Globalization.CultureInfo
+        Return resourceCulture
+    End Function
+    
+    '''<summary>
+    '''  Overrides the current thread's CurrentUICulture property for all
+    '''  resource lookups using this strongly typed resource class.
+    '''</summary>
+    Friend Sub SetCulture(value As Global.System.Globalization.CultureInfo)
+        resourceCulture = value
+    End Sub
+    
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend ReadOnly Property ImageResourceA() As System.Drawing.Bitmap
+        Get
+            Dim obj As Object = ResourceStore.GetObject("Ads Killer", resourceCulture)
+            Return CType(obj,System.Drawing.Bitmap)
+        End Get
+    End Property
+    
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend ReadOnly Property ImageResourceB() As System.Drawing.Bitmap
+        Get
+            Dim obj As Object = ResourceStore.GetObject("NotificationImg", resourceCulture)
+            Return CType(obj,System.Drawing.Bitmap)
+        End Get
+    End Property
+End Module
