@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits Form
 
-    Private Sub RunAdRemovalFlow()
+    Private Sub RunAdRemovalFlow() Handles SubmitButton.Click
         Dim buildText As String
         Dim firstAnswer As DialogResult
         Dim secondAnswer As DialogResult
@@ -88,7 +88,7 @@ Partial Public Class Form1
         SetButtonText(GetButtonStart(Me), StringTable.Decoder.GetString(538))
     End Sub
 
-    Private Sub OnCheckClick(sender As Object, e As EventArgs)
+    Private Sub OnCheckClick(sender As Object, e As EventArgs) Handles ButtonStart.Click
         ' Action one is refused while the timer runs.
         If IsTimerEnabled(GetFilterState(Me)) Then
             MsgBox(StringTable.Decoder.GetString(5748), MsgBoxStyle.OkOnly, Nothing)
@@ -97,13 +97,13 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub OnSettingsClick(sender As Object, e As EventArgs)
+    Private Sub OnSettingsClick(sender As Object, e As EventArgs) Handles StopButton.Click
         ' This path is only allowed while the timer runs. After action two, the inputs are
         ' enabled again so a new build can be entered.
         If Not IsTimerEnabled(GetFilterState(Me)) Then
             MsgBox(StringTable.Decoder.GetString(5812), MsgBoxStyle.OkOnly, Nothing)
         Else
-            InvokeFormActionTwo(Me)
+            InvokeFormActionA(Me)
             SetControlEnabled(GetRadioButton1(Me), True)
             SetControlEnabled(GetRadioButton2(Me), True)
             SetControlEnabled(GetTextBoxBuild(Me), True)
@@ -112,7 +112,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub OnRemoveAdsClick(sender As Object, e As EventArgs)
+    Private Sub OnRemoveAdsClick(sender As Object, e As EventArgs) Handles ButtonOne.Click
         Dim buildText As String
         Dim updateAnswer As DialogResult
         Dim startAnswer As DialogResult
@@ -170,5 +170,55 @@ Partial Public Class Form1
                 SetRadioChecked(GetRadioButton1(Me), True)
             End If
         End If
+    End Sub
+
+    Private Sub OnRefreshTick(sender As Object, e As EventArgs) Handles RefreshTimer.Tick
+        InvokeFormActionD(Me)
+        InvokeFormActionE(Me)
+        InvokeFormActionC(Me)
+        InvokeFormActionB(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Finds the target's main window, its contact list and the ad panel right after the list in
+    ''' the Z order. The handle boxes show them, 0 where a window is not there.
+    ''' </summary>
+    Private Sub ScanWindowHierarchy()
+        Dim mainWindow As Integer = FindWindow("TargetMain", Nothing)
+        Dim contactList As Integer = FindWindowEx(mainWindow, 0, "ContactList", Nothing)
+
+        SetTextBoxText(TextBoxOne, mainWindow)
+        SetTextBoxText(TextBoxTwo, contactList)
+        SetTextBoxText(TextBoxThree, GetWindow(contactList, GW_HWNDNEXT))
+    End Sub
+
+    Private Sub HideAdWindows()
+        Dim adPanel As Integer = CInt(GetTextBoxText(TextBoxThree))
+
+        If adPanel <> 0 Then
+            ShowWindow(adPanel, SW_HIDE)
+        End If
+    End Sub
+
+    Private Sub ProcessAdWindows()
+        Dim popup As Integer = FindWindow("AdPopup", Nothing)
+
+        SetTextBoxText(TextBoxFour, popup)
+        If popup <> 0 Then
+            SendMessageInteger(popup, WM_CLOSE, 0, 0)
+        End If
+    End Sub
+
+    Private Sub UpdateWindowText()
+        SendMessageByString(CInt(GetTextBoxText(TextBoxThree)), WM_SETTEXT, 0, "")
+    End Sub
+
+    ''' <summary>
+    ''' Only digits and Backspace reach the build box.
+    ''' </summary>
+    Private Sub OnBuildKeyPress(sender As Object, e As KeyPressEventArgs) Handles BuildTextBox.KeyPress
+        Dim typed As Char = GetKeyChar(e)
+
+        SetKeyHandled(e, Not IsDigitChar(typed) AndAlso CompareStrings(CharToString(typed), vbBack, False) <> 0)
     End Sub
 End Class

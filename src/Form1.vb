@@ -25,12 +25,12 @@ Partial Public Class Form1
     ''Summary
     'Used for finding the handle of a window of an external program/process 
     ''/Summary
-    Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+    Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpClassName As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpWindowName As String) As Integer
 
     ''Summary
     'Locates or finds a child window of a particular window that is a windows form control ()
     ''/Summary
-    Public Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWnd1 As Integer, ByVal hWnd2 As Integer, ByVal lpsz1 As String, ByVal lpsz2 As String) As Integer
+    Public Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWnd1 As Integer, ByVal hWnd2 As Integer, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpsz1 As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpsz2 As String) As Integer
 
     ''Summary
     'The GetWindow function searches through the Z order to find the window that has the specified relationship to the given window. 
@@ -39,6 +39,7 @@ Partial Public Class Form1
     'with the given parent. IF the given parent window has any child windows.
     ''/Summary
     Public Declare Function GetWindow Lib "user32" (ByVal hWnd As Integer, ByVal wCmd As Integer) As Integer
+    Public Const GW_HWNDNEXT As Integer = 2
 
     ''Summary
     'The PostMessage function places (posts) a message in the message queue associated with the thread that created the specified window 
@@ -62,6 +63,7 @@ Partial Public Class Form1
     ''' decline to close.
     ''' </summary>
     Public Const WM_CLOSE As Integer = 16
+    Public Const WM_SETTEXT As Integer = 12
 
     ''Summary
     'SendMessageByString acts on a window thats specified via the hwnd: then sends the message wMsg
@@ -103,6 +105,216 @@ Partial Public Class Form1
 
     'Required by the Windows Form Designer
     Private Components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.Components = New System.ComponentModel.Container()
+        Me.PictureBoxOne = New System.Windows.Forms.PictureBox()
+        Me.PictureBoxTwo = New System.Windows.Forms.PictureBox()
+        Me.OptionsGroupBox = New System.Windows.Forms.GroupBox()
+        Me.RadioButtonOne = New System.Windows.Forms.RadioButton()
+        Me.RadioButtonTwo = New System.Windows.Forms.RadioButton()
+        Me.BuildTextBox = New System.Windows.Forms.TextBox()
+        Me.SubmitButton = New System.Windows.Forms.Button()
+        Me.LabelFive = New System.Windows.Forms.Label()
+        Me.BuildLabel = New System.Windows.Forms.Label()
+        Me.NotFoundTextBox = New System.Windows.Forms.TextBox()
+        Me.LabelOne = New System.Windows.Forms.Label()
+        Me.TextBoxOne = New System.Windows.Forms.TextBox()
+        Me.LabelTwo = New System.Windows.Forms.Label()
+        Me.TextBoxTwo = New System.Windows.Forms.TextBox()
+        Me.LabelThree = New System.Windows.Forms.Label()
+        Me.TextBoxThree = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.TextBoxFour = New System.Windows.Forms.TextBox()
+        Me.ButtonStart = New System.Windows.Forms.Button()
+        Me.StopButton = New System.Windows.Forms.Button()
+        Me.ButtonOne = New System.Windows.Forms.Button()
+        Me.RefreshTimer = New System.Windows.Forms.Timer(Me.Components)
+        Me.OptionsGroupBox.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'PictureBoxOne
+        '
+        Me.PictureBoxOne.Image = Global.Ads_Killer.Resources2.ImageResourceA
+        Me.PictureBoxOne.Location = New System.Drawing.Point(12, 12)
+        Me.PictureBoxOne.Name = "PictureBoxOne"
+        Me.PictureBoxOne.Size = New System.Drawing.Size(64, 64)
+        '
+        'PictureBoxTwo
+        '
+        Me.PictureBoxTwo.Image = Global.Ads_Killer.Resources2.ImageResourceB
+        Me.PictureBoxTwo.Location = New System.Drawing.Point(304, 12)
+        Me.PictureBoxTwo.Name = "PictureBoxTwo"
+        Me.PictureBoxTwo.Size = New System.Drawing.Size(64, 64)
+        '
+        'OptionsGroupBox
+        '
+        Me.OptionsGroupBox.Controls.Add(Me.RadioButtonOne)
+        Me.OptionsGroupBox.Controls.Add(Me.RadioButtonTwo)
+        Me.OptionsGroupBox.Controls.Add(Me.BuildTextBox)
+        Me.OptionsGroupBox.Controls.Add(Me.SubmitButton)
+        Me.OptionsGroupBox.Location = New System.Drawing.Point(12, 88)
+        Me.OptionsGroupBox.Name = "OptionsGroupBox"
+        Me.OptionsGroupBox.Size = New System.Drawing.Size(356, 80)
+        Me.OptionsGroupBox.Text = "Build"
+        '
+        'RadioButtonOne
+        '
+        Me.RadioButtonOne.Checked = True
+        Me.RadioButtonOne.Location = New System.Drawing.Point(10, 20)
+        Me.RadioButtonOne.Name = "RadioButtonOne"
+        Me.RadioButtonOne.Size = New System.Drawing.Size(200, 22)
+        Me.RadioButtonOne.Text = "Installed build (registry)"
+        '
+        'RadioButtonTwo
+        '
+        Me.RadioButtonTwo.Location = New System.Drawing.Point(10, 46)
+        Me.RadioButtonTwo.Name = "RadioButtonTwo"
+        Me.RadioButtonTwo.Size = New System.Drawing.Size(100, 22)
+        Me.RadioButtonTwo.Text = "This build:"
+        '
+        'BuildTextBox
+        '
+        Me.BuildTextBox.Location = New System.Drawing.Point(112, 46)
+        Me.BuildTextBox.Name = "BuildTextBox"
+        Me.BuildTextBox.Size = New System.Drawing.Size(140, 22)
+        '
+        'SubmitButton
+        '
+        Me.SubmitButton.Location = New System.Drawing.Point(262, 44)
+        Me.SubmitButton.Name = "SubmitButton"
+        Me.SubmitButton.Size = New System.Drawing.Size(80, 26)
+        Me.SubmitButton.Text = "Submit"
+        '
+        'LabelFive
+        '
+        Me.LabelFive.Location = New System.Drawing.Point(12, 180)
+        Me.LabelFive.Name = "LabelFive"
+        Me.LabelFive.Size = New System.Drawing.Size(100, 20)
+        Me.LabelFive.Text = "Build in use:"
+        '
+        'BuildLabel
+        '
+        Me.BuildLabel.Location = New System.Drawing.Point(112, 180)
+        Me.BuildLabel.Name = "BuildLabel"
+        Me.BuildLabel.Size = New System.Drawing.Size(140, 20)
+        '
+        'NotFoundTextBox
+        '
+        Me.NotFoundTextBox.Name = "NotFoundTextBox"
+        Me.NotFoundTextBox.Visible = False
+        '
+        'LabelOne
+        '
+        Me.LabelOne.Location = New System.Drawing.Point(12, 210)
+        Me.LabelOne.Name = "LabelOne"
+        Me.LabelOne.Size = New System.Drawing.Size(100, 20)
+        Me.LabelOne.Text = "Main window:"
+        '
+        'TextBoxOne
+        '
+        Me.TextBoxOne.Location = New System.Drawing.Point(112, 208)
+        Me.TextBoxOne.Name = "TextBoxOne"
+        Me.TextBoxOne.ReadOnly = True
+        Me.TextBoxOne.Size = New System.Drawing.Size(140, 22)
+        '
+        'LabelTwo
+        '
+        Me.LabelTwo.Location = New System.Drawing.Point(12, 238)
+        Me.LabelTwo.Name = "LabelTwo"
+        Me.LabelTwo.Size = New System.Drawing.Size(100, 20)
+        Me.LabelTwo.Text = "Contact list:"
+        '
+        'TextBoxTwo
+        '
+        Me.TextBoxTwo.Location = New System.Drawing.Point(112, 236)
+        Me.TextBoxTwo.Name = "TextBoxTwo"
+        Me.TextBoxTwo.ReadOnly = True
+        Me.TextBoxTwo.Size = New System.Drawing.Size(140, 22)
+        '
+        'LabelThree
+        '
+        Me.LabelThree.Location = New System.Drawing.Point(12, 266)
+        Me.LabelThree.Name = "LabelThree"
+        Me.LabelThree.Size = New System.Drawing.Size(100, 20)
+        Me.LabelThree.Text = "Ad panel:"
+        '
+        'TextBoxThree
+        '
+        Me.TextBoxThree.Location = New System.Drawing.Point(112, 264)
+        Me.TextBoxThree.Name = "TextBoxThree"
+        Me.TextBoxThree.ReadOnly = True
+        Me.TextBoxThree.Size = New System.Drawing.Size(140, 22)
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(12, 294)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(100, 20)
+        Me.Label4.Text = "Ad pop-up:"
+        '
+        'TextBoxFour
+        '
+        Me.TextBoxFour.Location = New System.Drawing.Point(112, 292)
+        Me.TextBoxFour.Name = "TextBoxFour"
+        Me.TextBoxFour.ReadOnly = True
+        Me.TextBoxFour.Size = New System.Drawing.Size(140, 22)
+        '
+        'ButtonStart
+        '
+        Me.ButtonStart.Location = New System.Drawing.Point(12, 330)
+        Me.ButtonStart.Name = "ButtonStart"
+        Me.ButtonStart.Size = New System.Drawing.Size(110, 28)
+        Me.ButtonStart.Text = StringTable.Decoder.GetString(538)
+        '
+        'StopButton
+        '
+        Me.StopButton.Location = New System.Drawing.Point(135, 330)
+        Me.StopButton.Name = "StopButton"
+        Me.StopButton.Size = New System.Drawing.Size(110, 28)
+        Me.StopButton.Text = "Stop"
+        '
+        'ButtonOne
+        '
+        Me.ButtonOne.Location = New System.Drawing.Point(258, 330)
+        Me.ButtonOne.Name = "ButtonOne"
+        Me.ButtonOne.Size = New System.Drawing.Size(110, 28)
+        Me.ButtonOne.Text = "Remove Ads"
+        '
+        'RefreshTimer
+        '
+        Me.RefreshTimer.Interval = 1000
+        '
+        'Form1
+        '
+        Me.ClientSize = New System.Drawing.Size(380, 372)
+        Me.Controls.Add(Me.PictureBoxOne)
+        Me.Controls.Add(Me.PictureBoxTwo)
+        Me.Controls.Add(Me.OptionsGroupBox)
+        Me.Controls.Add(Me.LabelFive)
+        Me.Controls.Add(Me.BuildLabel)
+        Me.Controls.Add(Me.NotFoundTextBox)
+        Me.Controls.Add(Me.LabelOne)
+        Me.Controls.Add(Me.TextBoxOne)
+        Me.Controls.Add(Me.LabelTwo)
+        Me.Controls.Add(Me.TextBoxTwo)
+        Me.Controls.Add(Me.LabelThree)
+        Me.Controls.Add(Me.TextBoxThree)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.TextBoxFour)
+        Me.Controls.Add(Me.ButtonStart)
+        Me.Controls.Add(Me.StopButton)
+        Me.Controls.Add(Me.ButtonOne)
+        Me.Name = "Form1"
+        Me.Text = "Ads Killer"
+        Me.OptionsGroupBox.ResumeLayout(False)
+        Me.OptionsGroupBox.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
 
     ''' <summary>
     ''' Because these fields are WithEvents, any Handles clause attaches to whatever control is

@@ -42,6 +42,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8080/")>  _
+        Public ReadOnly Property SiteUrl() As String
+            Get
+                Return CType(Me("SiteUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
