@@ -110,8 +110,8 @@ Partial Public Class Form1
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.Components = New System.ComponentModel.Container()
-        Me.PictureBoxOne = New System.Windows.Forms.PictureBox()
-        Me.PictureBoxTwo = New System.Windows.Forms.PictureBox()
+        Me.AdsKillerPictureBox = New System.Windows.Forms.PictureBox()
+        Me.NotificationPictureBox = New System.Windows.Forms.PictureBox()
         Me.OptionsGroupBox = New System.Windows.Forms.GroupBox()
         Me.RadioButtonOne = New System.Windows.Forms.RadioButton()
         Me.RadioButtonTwo = New System.Windows.Forms.RadioButton()
@@ -135,19 +135,19 @@ Partial Public Class Form1
         Me.OptionsGroupBox.SuspendLayout()
         Me.SuspendLayout()
         '
-        'PictureBoxOne
+        'AdsKillerPictureBox
         '
-        Me.PictureBoxOne.Image = Global.Ads_Killer.Resources2.ImageResourceA
-        Me.PictureBoxOne.Location = New System.Drawing.Point(12, 12)
-        Me.PictureBoxOne.Name = "PictureBoxOne"
-        Me.PictureBoxOne.Size = New System.Drawing.Size(64, 64)
+        Me.AdsKillerPictureBox.Image = Global.Ads_Killer.Resources.AdsKillerImage
+        Me.AdsKillerPictureBox.Location = New System.Drawing.Point(12, 12)
+        Me.AdsKillerPictureBox.Name = "AdsKillerPictureBox"
+        Me.AdsKillerPictureBox.Size = New System.Drawing.Size(64, 64)
         '
-        'PictureBoxTwo
+        'NotificationPictureBox
         '
-        Me.PictureBoxTwo.Image = Global.Ads_Killer.Resources2.ImageResourceB
-        Me.PictureBoxTwo.Location = New System.Drawing.Point(304, 12)
-        Me.PictureBoxTwo.Name = "PictureBoxTwo"
-        Me.PictureBoxTwo.Size = New System.Drawing.Size(64, 64)
+        Me.NotificationPictureBox.Image = Global.Ads_Killer.Resources.NotificationImage
+        Me.NotificationPictureBox.Location = New System.Drawing.Point(304, 12)
+        Me.NotificationPictureBox.Name = "NotificationPictureBox"
+        Me.NotificationPictureBox.Size = New System.Drawing.Size(64, 64)
         '
         'OptionsGroupBox
         '
@@ -290,8 +290,8 @@ Partial Public Class Form1
         'Form1
         '
         Me.ClientSize = New System.Drawing.Size(380, 372)
-        Me.Controls.Add(Me.PictureBoxOne)
-        Me.Controls.Add(Me.PictureBoxTwo)
+        Me.Controls.Add(Me.AdsKillerPictureBox)
+        Me.Controls.Add(Me.NotificationPictureBox)
         Me.Controls.Add(Me.OptionsGroupBox)
         Me.Controls.Add(Me.LabelFive)
         Me.Controls.Add(Me.BuildLabel)
@@ -353,8 +353,8 @@ Partial Public Class Form1
     Friend WithEvents LabelSix As System.Windows.Forms.Label
     Friend WithEvents LabelSeven As System.Windows.Forms.Label
     Friend WithEvents OptionsGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents PictureBoxOne As System.Windows.Forms.PictureBox
-    Friend WithEvents PictureBoxTwo As System.Windows.Forms.PictureBox
+    Friend WithEvents AdsKillerPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents NotificationPictureBox As System.Windows.Forms.PictureBox
     Friend WithEvents LabelNine As System.Windows.Forms.Label
     Friend WithEvents LabelTen As System.Windows.Forms.Label
     Friend WithEvents LinkLabelOne As System.Windows.Forms.LinkLabel

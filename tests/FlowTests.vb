@@ -6,8 +6,8 @@ Public Class FlowTests
     Public Sub MainFormOpensWithItsControlsAndImages()
         Using form = MainForm.Open()
             Assert.Equal("Ads Killer", form.Text)
-            Assert.NotNull(form.PictureBoxOne.Image)
-            Assert.NotNull(form.PictureBoxTwo.Image)
+            Assert.NotNull(form.AdsKillerPictureBox.Image)
+            Assert.NotNull(form.NotificationPictureBox.Image)
             Assert.True(form.RadioButtonOne.Checked)
             Assert.Equal("[538]", form.ButtonStart.Text)
         End Using

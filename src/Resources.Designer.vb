@@ -9,7 +9,7 @@ Imports System
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
  Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-Friend Module Resources2
+Friend Module Resources
     
     Private resourceMan As Global.System.Resources.ResourceManager
     
@@ -19,10 +19,10 @@ Friend Module Resources2
     '''  Returns the cached ResourceManager instance used by this class.
     '''</summary>
     <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Friend ReadOnly Property ResourceStore() As Global.System.Resources.ResourceManager
+    Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
         Get
             If Object.ReferenceEquals(resourceMan, Nothing) Then
-                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("Ads_Killer.Resources", GetType(Resources2).Assembly)
+                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("Ads_Killer.Resources", GetType(Resources).Assembly)
                 resourceMan = temp
             End If
             Return resourceMan
@@ -44,9 +44,9 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend ReadOnly Property ImageResourceA() As System.Drawing.Bitmap
+    Friend ReadOnly Property AdsKillerImage() As System.Drawing.Bitmap
         Get
-            Dim obj As Object = ResourceStore.GetObject("Ads Killer", resourceCulture)
+            Dim obj As Object = ResourceManager.GetObject("Ads Killer", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
         End Get
     End Property
@@ -54,9 +54,9 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend ReadOnly Property ImageResourceB() As System.Drawing.Bitmap
+    Friend ReadOnly Property NotificationImage() As System.Drawing.Bitmap
         Get
-            Dim obj As Object = ResourceStore.GetObject("NotificationImg", resourceCulture)
+            Dim obj As Object = ResourceManager.GetObject("NotificationImg", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
         End Get
     End Property
