@@ -13,7 +13,7 @@ Partial Public Class Form1
 
         ' The first radio button reads the build from the registry. The second uses whatever
         ' build is already typed in the text box.
-        If GetRadioButtonChecked(GetRadioButton1(Me)) Then
+        If GetRadioButtonChecked(GetRadioButtonRegistry(Me)) Then
             SetTextBoxText(GetTextBoxBuild(Me), "")
             buildText = CStr(My.Computer.Registry.GetValue(StringTable.Decoder.GetString(4816), StringTable.Decoder.GetString(4888), Nothing))
             SetLabelText(GetLabelBuild(Me), buildText)
@@ -44,7 +44,7 @@ Partial Public Class Form1
                     End If
                 End If
             End If
-        ElseIf GetRadioButtonChecked(GetRadioButton2(Me)) Then
+        ElseIf GetRadioButtonChecked(GetRadioButtonTypedBuild(Me)) Then
             ' Here the build comes only from the text box, so an empty box stops the flow
             ' before ProcessUrl.
             If IsNullOrEmptyString(GetTextBoxText(GetTextBoxBuild(Me))) Then
@@ -104,15 +104,15 @@ Partial Public Class Form1
             MsgBox(StringTable.Decoder.GetString(5812), MsgBoxStyle.OkOnly, Nothing)
         Else
             InvokeFormActionA(Me)
-            SetControlEnabled(GetRadioButton1(Me), True)
-            SetControlEnabled(GetRadioButton2(Me), True)
+            SetControlEnabled(GetRadioButtonRegistry(Me), True)
+            SetControlEnabled(GetRadioButtonTypedBuild(Me), True)
             SetControlEnabled(GetTextBoxBuild(Me), True)
             SetControlEnabled(GetButtonSubmit(Me), True)
             MsgBox(StringTable.Decoder.GetString(5868), MsgBoxStyle.OkOnly, Nothing)
         End If
     End Sub
 
-    Private Sub OnRemoveAdsClick(sender As Object, e As EventArgs) Handles ButtonOne.Click
+    Private Sub OnRemoveAdsClick(sender As Object, e As EventArgs) Handles RemoveAdsButton.Click
         Dim buildText As String
         Dim updateAnswer As DialogResult
         Dim startAnswer As DialogResult
@@ -129,7 +129,7 @@ Partial Public Class Form1
             SetControlEnabled(GetButtonSubmit(Me), False)
             SetControlEnabled(GetButtonStop(Me), False)
             MsgBox(StringTable.Decoder.GetString(5928), MsgBoxStyle.Exclamation, Nothing)
-            SetRadioChecked(GetRadioButton1(Me), True)
+            SetRadioChecked(GetRadioButtonRegistry(Me), True)
         ElseIf buildText <> Nothing Then
             SetLabelText(GetLabelBuild(Me), buildText)
             SetTextBoxText(GetTextBoxBuild(Me), buildText)
@@ -148,10 +148,10 @@ Partial Public Class Form1
                 SetControlEnabled(GetTextBoxBuild(Me), True)
                 SetControlEnabled(GetButtonStart(Me), True)
                 SetControlEnabled(GetButtonSubmit(Me), True)
-                SetControlEnabled(GetRadioButton2(Me), True)
+                SetControlEnabled(GetRadioButtonTypedBuild(Me), True)
                 ' Selecting the first radio button resets the source to the registry for the
                 ' next run.
-                SetRadioChecked(GetRadioButton1(Me), True)
+                SetRadioChecked(GetRadioButtonRegistry(Me), True)
             Else
                 SetLabelText(GetLabelBuild(Me), buildText)
                 SetTextBoxText(GetTextBoxBuild(Me), buildText)
@@ -166,8 +166,8 @@ Partial Public Class Form1
                 SetControlEnabled(GetTextBoxBuild(Me), True)
                 SetControlEnabled(GetButtonStart(Me), True)
                 SetControlEnabled(GetButtonSubmit(Me), True)
-                SetControlEnabled(GetRadioButton2(Me), True)
-                SetRadioChecked(GetRadioButton1(Me), True)
+                SetControlEnabled(GetRadioButtonTypedBuild(Me), True)
+                SetRadioChecked(GetRadioButtonRegistry(Me), True)
             End If
         End If
     End Sub
@@ -187,13 +187,13 @@ Partial Public Class Form1
         Dim mainWindow As Integer = FindWindow("TargetMain", Nothing)
         Dim contactList As Integer = FindWindowEx(mainWindow, 0, "ContactList", Nothing)
 
-        SetTextBoxText(TextBoxOne, mainWindow)
-        SetTextBoxText(TextBoxTwo, contactList)
-        SetTextBoxText(TextBoxThree, GetWindow(contactList, GW_HWNDNEXT))
+        SetTextBoxText(MainWindowTextBox, mainWindow)
+        SetTextBoxText(ContactListTextBox, contactList)
+        SetTextBoxText(AdPanelTextBox, GetWindow(contactList, GW_HWNDNEXT))
     End Sub
 
     Private Sub HideAdWindows()
-        Dim adPanel As Integer = CInt(GetTextBoxText(TextBoxThree))
+        Dim adPanel As Integer = CInt(GetTextBoxText(AdPanelTextBox))
 
         If adPanel <> 0 Then
             ShowWindow(adPanel, SW_HIDE)
@@ -203,14 +203,14 @@ Partial Public Class Form1
     Private Sub ProcessAdWindows()
         Dim popup As Integer = FindWindow("AdPopup", Nothing)
 
-        SetTextBoxText(TextBoxFour, popup)
+        SetTextBoxText(AdPopupTextBox, popup)
         If popup <> 0 Then
             SendMessageInteger(popup, WM_CLOSE, 0, 0)
         End If
     End Sub
 
     Private Sub UpdateWindowText()
-        SendMessageByString(CInt(GetTextBoxText(TextBoxThree)), WM_SETTEXT, 0, "")
+        SendMessageByString(CInt(GetTextBoxText(AdPanelTextBox)), WM_SETTEXT, 0, "")
     End Sub
 
     ''' <summary>

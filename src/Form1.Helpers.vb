@@ -98,12 +98,12 @@ Partial Public Class Form1
         Return DirectCast(form, Form1).BuildLabel
     End Function
 
-    Friend Shared Function GetRadioButton1(form As Object) As Object
-        Return DirectCast(form, Form1).RadioButtonOne
+    Friend Shared Function GetRadioButtonRegistry(form As Object) As Object
+        Return DirectCast(form, Form1).RegistryRadioButton
     End Function
 
-    Friend Shared Function GetRadioButton2(form As Object) As Object
-        Return DirectCast(form, Form1).RadioButtonTwo
+    Friend Shared Function GetRadioButtonTypedBuild(form As Object) As Object
+        Return DirectCast(form, Form1).TypedBuildRadioButton
     End Function
 
     Friend Shared Function GetButtonStart(form As Object) As Object

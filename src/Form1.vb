@@ -113,24 +113,24 @@ Partial Public Class Form1
         Me.AdsKillerPictureBox = New System.Windows.Forms.PictureBox()
         Me.NotificationPictureBox = New System.Windows.Forms.PictureBox()
         Me.OptionsGroupBox = New System.Windows.Forms.GroupBox()
-        Me.RadioButtonOne = New System.Windows.Forms.RadioButton()
-        Me.RadioButtonTwo = New System.Windows.Forms.RadioButton()
+        Me.RegistryRadioButton = New System.Windows.Forms.RadioButton()
+        Me.TypedBuildRadioButton = New System.Windows.Forms.RadioButton()
         Me.BuildTextBox = New System.Windows.Forms.TextBox()
         Me.SubmitButton = New System.Windows.Forms.Button()
         Me.LabelFive = New System.Windows.Forms.Label()
         Me.BuildLabel = New System.Windows.Forms.Label()
         Me.NotFoundTextBox = New System.Windows.Forms.TextBox()
         Me.LabelOne = New System.Windows.Forms.Label()
-        Me.TextBoxOne = New System.Windows.Forms.TextBox()
+        Me.MainWindowTextBox = New System.Windows.Forms.TextBox()
         Me.LabelTwo = New System.Windows.Forms.Label()
-        Me.TextBoxTwo = New System.Windows.Forms.TextBox()
+        Me.ContactListTextBox = New System.Windows.Forms.TextBox()
         Me.LabelThree = New System.Windows.Forms.Label()
-        Me.TextBoxThree = New System.Windows.Forms.TextBox()
+        Me.AdPanelTextBox = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.TextBoxFour = New System.Windows.Forms.TextBox()
+        Me.AdPopupTextBox = New System.Windows.Forms.TextBox()
         Me.ButtonStart = New System.Windows.Forms.Button()
         Me.StopButton = New System.Windows.Forms.Button()
-        Me.ButtonOne = New System.Windows.Forms.Button()
+        Me.RemoveAdsButton = New System.Windows.Forms.Button()
         Me.RefreshTimer = New System.Windows.Forms.Timer(Me.Components)
         Me.OptionsGroupBox.SuspendLayout()
         Me.SuspendLayout()
@@ -151,8 +151,8 @@ Partial Public Class Form1
         '
         'OptionsGroupBox
         '
-        Me.OptionsGroupBox.Controls.Add(Me.RadioButtonOne)
-        Me.OptionsGroupBox.Controls.Add(Me.RadioButtonTwo)
+        Me.OptionsGroupBox.Controls.Add(Me.RegistryRadioButton)
+        Me.OptionsGroupBox.Controls.Add(Me.TypedBuildRadioButton)
         Me.OptionsGroupBox.Controls.Add(Me.BuildTextBox)
         Me.OptionsGroupBox.Controls.Add(Me.SubmitButton)
         Me.OptionsGroupBox.Location = New System.Drawing.Point(12, 88)
@@ -160,20 +160,20 @@ Partial Public Class Form1
         Me.OptionsGroupBox.Size = New System.Drawing.Size(356, 80)
         Me.OptionsGroupBox.Text = "Build"
         '
-        'RadioButtonOne
+        'RegistryRadioButton
         '
-        Me.RadioButtonOne.Checked = True
-        Me.RadioButtonOne.Location = New System.Drawing.Point(10, 20)
-        Me.RadioButtonOne.Name = "RadioButtonOne"
-        Me.RadioButtonOne.Size = New System.Drawing.Size(200, 22)
-        Me.RadioButtonOne.Text = "Installed build (registry)"
+        Me.RegistryRadioButton.Checked = True
+        Me.RegistryRadioButton.Location = New System.Drawing.Point(10, 20)
+        Me.RegistryRadioButton.Name = "RegistryRadioButton"
+        Me.RegistryRadioButton.Size = New System.Drawing.Size(200, 22)
+        Me.RegistryRadioButton.Text = "Installed build (registry)"
         '
-        'RadioButtonTwo
+        'TypedBuildRadioButton
         '
-        Me.RadioButtonTwo.Location = New System.Drawing.Point(10, 46)
-        Me.RadioButtonTwo.Name = "RadioButtonTwo"
-        Me.RadioButtonTwo.Size = New System.Drawing.Size(100, 22)
-        Me.RadioButtonTwo.Text = "This build:"
+        Me.TypedBuildRadioButton.Location = New System.Drawing.Point(10, 46)
+        Me.TypedBuildRadioButton.Name = "TypedBuildRadioButton"
+        Me.TypedBuildRadioButton.Size = New System.Drawing.Size(100, 22)
+        Me.TypedBuildRadioButton.Text = "This build:"
         '
         'BuildTextBox
         '
@@ -213,12 +213,12 @@ Partial Public Class Form1
         Me.LabelOne.Size = New System.Drawing.Size(100, 20)
         Me.LabelOne.Text = "Main window:"
         '
-        'TextBoxOne
+        'MainWindowTextBox
         '
-        Me.TextBoxOne.Location = New System.Drawing.Point(112, 208)
-        Me.TextBoxOne.Name = "TextBoxOne"
-        Me.TextBoxOne.ReadOnly = True
-        Me.TextBoxOne.Size = New System.Drawing.Size(140, 22)
+        Me.MainWindowTextBox.Location = New System.Drawing.Point(112, 208)
+        Me.MainWindowTextBox.Name = "MainWindowTextBox"
+        Me.MainWindowTextBox.ReadOnly = True
+        Me.MainWindowTextBox.Size = New System.Drawing.Size(140, 22)
         '
         'LabelTwo
         '
@@ -227,12 +227,12 @@ Partial Public Class Form1
         Me.LabelTwo.Size = New System.Drawing.Size(100, 20)
         Me.LabelTwo.Text = "Contact list:"
         '
-        'TextBoxTwo
+        'ContactListTextBox
         '
-        Me.TextBoxTwo.Location = New System.Drawing.Point(112, 236)
-        Me.TextBoxTwo.Name = "TextBoxTwo"
-        Me.TextBoxTwo.ReadOnly = True
-        Me.TextBoxTwo.Size = New System.Drawing.Size(140, 22)
+        Me.ContactListTextBox.Location = New System.Drawing.Point(112, 236)
+        Me.ContactListTextBox.Name = "ContactListTextBox"
+        Me.ContactListTextBox.ReadOnly = True
+        Me.ContactListTextBox.Size = New System.Drawing.Size(140, 22)
         '
         'LabelThree
         '
@@ -241,12 +241,12 @@ Partial Public Class Form1
         Me.LabelThree.Size = New System.Drawing.Size(100, 20)
         Me.LabelThree.Text = "Ad panel:"
         '
-        'TextBoxThree
+        'AdPanelTextBox
         '
-        Me.TextBoxThree.Location = New System.Drawing.Point(112, 264)
-        Me.TextBoxThree.Name = "TextBoxThree"
-        Me.TextBoxThree.ReadOnly = True
-        Me.TextBoxThree.Size = New System.Drawing.Size(140, 22)
+        Me.AdPanelTextBox.Location = New System.Drawing.Point(112, 264)
+        Me.AdPanelTextBox.Name = "AdPanelTextBox"
+        Me.AdPanelTextBox.ReadOnly = True
+        Me.AdPanelTextBox.Size = New System.Drawing.Size(140, 22)
         '
         'Label4
         '
@@ -255,12 +255,12 @@ Partial Public Class Form1
         Me.Label4.Size = New System.Drawing.Size(100, 20)
         Me.Label4.Text = "Ad pop-up:"
         '
-        'TextBoxFour
+        'AdPopupTextBox
         '
-        Me.TextBoxFour.Location = New System.Drawing.Point(112, 292)
-        Me.TextBoxFour.Name = "TextBoxFour"
-        Me.TextBoxFour.ReadOnly = True
-        Me.TextBoxFour.Size = New System.Drawing.Size(140, 22)
+        Me.AdPopupTextBox.Location = New System.Drawing.Point(112, 292)
+        Me.AdPopupTextBox.Name = "AdPopupTextBox"
+        Me.AdPopupTextBox.ReadOnly = True
+        Me.AdPopupTextBox.Size = New System.Drawing.Size(140, 22)
         '
         'ButtonStart
         '
@@ -276,12 +276,12 @@ Partial Public Class Form1
         Me.StopButton.Size = New System.Drawing.Size(110, 28)
         Me.StopButton.Text = "Stop"
         '
-        'ButtonOne
+        'RemoveAdsButton
         '
-        Me.ButtonOne.Location = New System.Drawing.Point(258, 330)
-        Me.ButtonOne.Name = "ButtonOne"
-        Me.ButtonOne.Size = New System.Drawing.Size(110, 28)
-        Me.ButtonOne.Text = "Remove Ads"
+        Me.RemoveAdsButton.Location = New System.Drawing.Point(258, 330)
+        Me.RemoveAdsButton.Name = "RemoveAdsButton"
+        Me.RemoveAdsButton.Size = New System.Drawing.Size(110, 28)
+        Me.RemoveAdsButton.Text = "Remove Ads"
         '
         'RefreshTimer
         '
@@ -297,16 +297,16 @@ Partial Public Class Form1
         Me.Controls.Add(Me.BuildLabel)
         Me.Controls.Add(Me.NotFoundTextBox)
         Me.Controls.Add(Me.LabelOne)
-        Me.Controls.Add(Me.TextBoxOne)
+        Me.Controls.Add(Me.MainWindowTextBox)
         Me.Controls.Add(Me.LabelTwo)
-        Me.Controls.Add(Me.TextBoxTwo)
+        Me.Controls.Add(Me.ContactListTextBox)
         Me.Controls.Add(Me.LabelThree)
-        Me.Controls.Add(Me.TextBoxThree)
+        Me.Controls.Add(Me.AdPanelTextBox)
         Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.TextBoxFour)
+        Me.Controls.Add(Me.AdPopupTextBox)
         Me.Controls.Add(Me.ButtonStart)
         Me.Controls.Add(Me.StopButton)
-        Me.Controls.Add(Me.ButtonOne)
+        Me.Controls.Add(Me.RemoveAdsButton)
         Me.Name = "Form1"
         Me.Text = "Ads Killer"
         Me.OptionsGroupBox.ResumeLayout(False)
@@ -322,11 +322,11 @@ Partial Public Class Form1
     ''' </summary>
     Friend WithEvents TextBoxSix As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxFive As System.Windows.Forms.TextBox
-    Friend WithEvents TextBoxFour As System.Windows.Forms.TextBox
+    Friend WithEvents AdPopupTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ButtonEight As System.Windows.Forms.Button
-    Friend WithEvents TextBoxThree As System.Windows.Forms.TextBox
-    Friend WithEvents TextBoxTwo As System.Windows.Forms.TextBox
-    Friend WithEvents TextBoxOne As System.Windows.Forms.TextBox
+    Friend WithEvents AdPanelTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ContactListTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MainWindowTextBox As System.Windows.Forms.TextBox
     Friend WithEvents LabelOne As System.Windows.Forms.Label
     Friend WithEvents LabelTwo As System.Windows.Forms.Label
     Friend WithEvents LabelThree As System.Windows.Forms.Label
@@ -335,8 +335,8 @@ Partial Public Class Form1
     Friend WithEvents TextBoxEight As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxNine As System.Windows.Forms.TextBox
     Friend WithEvents BuildLabel As System.Windows.Forms.Label
-    Friend WithEvents RadioButtonTwo As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButtonOne As System.Windows.Forms.RadioButton
+    Friend WithEvents TypedBuildRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents RegistryRadioButton As System.Windows.Forms.RadioButton
     Friend WithEvents LabelEight As System.Windows.Forms.Label
     Friend WithEvents BuildTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SubmitButton As System.Windows.Forms.Button
@@ -348,7 +348,7 @@ Partial Public Class Form1
     Friend WithEvents StopButton As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents LabelFive As System.Windows.Forms.Label
-    Friend WithEvents ButtonOne As System.Windows.Forms.Button
+    Friend WithEvents RemoveAdsButton As System.Windows.Forms.Button
     Friend WithEvents NotFoundTextBox As System.Windows.Forms.TextBox
     Friend WithEvents LabelSix As System.Windows.Forms.Label
     Friend WithEvents LabelSeven As System.Windows.Forms.Label

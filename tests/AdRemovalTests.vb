@@ -11,7 +11,7 @@ Public Class AdRemovalTests
             Using form = MainForm.Open()
                 form.ButtonStart.PerformClick()
                 MainForm.Pump(1500)
-                Assert.Equal({ids(1), ids(2), ids(3), ids(4)}, {form.TextBoxOne.Text, form.TextBoxTwo.Text, form.TextBoxThree.Text, form.TextBoxFour.Text})
+                Assert.Equal({ids(1), ids(2), ids(3), ids(4)}, {form.MainWindowTextBox.Text, form.ContactListTextBox.Text, form.AdPanelTextBox.Text, form.AdPopupTextBox.Text})
                 MainForm.Pump(1000)
                 ClickAnswering(form.StopButton, DialogResult.OK)
             End Using
@@ -26,7 +26,7 @@ Public Class AdRemovalTests
         Using form = MainForm.Open()
             form.ButtonStart.PerformClick()
             MainForm.Pump(1500)
-            Assert.Equal({"0", "0", "0", "0"}, {form.TextBoxOne.Text, form.TextBoxTwo.Text, form.TextBoxThree.Text, form.TextBoxFour.Text})
+            Assert.Equal({"0", "0", "0", "0"}, {form.MainWindowTextBox.Text, form.ContactListTextBox.Text, form.AdPanelTextBox.Text, form.AdPopupTextBox.Text})
             Assert.True(form.RefreshTimer.Enabled)
         End Using
     End Sub

@@ -8,7 +8,7 @@ Public Class FlowTests
             Assert.Equal("Ads Killer", form.Text)
             Assert.NotNull(form.AdsKillerPictureBox.Image)
             Assert.NotNull(form.NotificationPictureBox.Image)
-            Assert.True(form.RadioButtonOne.Checked)
+            Assert.True(form.RegistryRadioButton.Checked)
             Assert.Equal("[538]", form.ButtonStart.Text)
         End Using
     End Sub
@@ -16,7 +16,7 @@ Public Class FlowTests
     <Fact>
     Public Sub SubmitOfATypedSupportedBuildAsksThenStartsOnOk()
         Using form = MainForm.Open()
-            form.RadioButtonTwo.Checked = True
+            form.TypedBuildRadioButton.Checked = True
             form.BuildTextBox.Text = "5678"
 
             Assert.Equal("[4600]5678[4692]", ClickAnswering(form.SubmitButton, DialogResult.Cancel))
@@ -34,7 +34,7 @@ Public Class FlowTests
     <Fact>
     Public Sub SubmitRefusesAnUnknownBuildAndAnEmptyBox()
         Using form = MainForm.Open()
-            form.RadioButtonTwo.Checked = True
+            form.TypedBuildRadioButton.Checked = True
             form.BuildTextBox.Text = "9999"
             Assert.Equal("[5526]9999[5596]", ClickAnswering(form.SubmitButton, DialogResult.OK))
             Assert.Equal("[5080]", form.NotFoundTextBox.Text)
