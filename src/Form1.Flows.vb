@@ -40,7 +40,7 @@ Partial Public Class Form1
                     If firstAnswer = DialogResult.Cancel Then
                         Exit Sub
                     ElseIf firstAnswer = DialogResult.OK Then
-                        InvokeFormActionOne(Me)
+                        InvokeUpdateControlStates(Me)
                     End If
                 End If
             End If
@@ -61,7 +61,7 @@ Partial Public Class Form1
                     If secondAnswer = DialogResult.Cancel Then
                         Exit Sub
                     ElseIf secondAnswer = DialogResult.OK Then
-                        InvokeFormActionOne(Me)
+                        InvokeUpdateControlStates(Me)
                     End If
                 End If
             End If
@@ -88,22 +88,22 @@ Partial Public Class Form1
         SetButtonText(GetButtonStart(Me), StringTable.Decoder.GetString(538))
     End Sub
 
-    Private Sub OnCheckClick(sender As Object, e As EventArgs) Handles ButtonStart.Click
-        ' Action one is refused while the timer runs.
+    Private Sub OnStartClick(sender As Object, e As EventArgs) Handles ButtonStart.Click
+        ' Start is refused while the timer runs.
         If IsTimerEnabled(GetFilterState(Me)) Then
             MsgBox(StringTable.Decoder.GetString(5748), MsgBoxStyle.OkOnly, Nothing)
         Else
-            InvokeFormActionOne(Me)
+            InvokeUpdateControlStates(Me)
         End If
     End Sub
 
-    Private Sub OnSettingsClick(sender As Object, e As EventArgs) Handles StopButton.Click
-        ' This path is only allowed while the timer runs. After action two, the inputs are
+    Private Sub OnStopClick(sender As Object, e As EventArgs) Handles StopButton.Click
+        ' This path is only allowed while the timer runs. After stopping, the inputs are
         ' enabled again so a new build can be entered.
         If Not IsTimerEnabled(GetFilterState(Me)) Then
             MsgBox(StringTable.Decoder.GetString(5812), MsgBoxStyle.OkOnly, Nothing)
         Else
-            InvokeFormActionA(Me)
+            InvokeRefreshButtonStates(Me)
             SetControlEnabled(GetRadioButtonRegistry(Me), True)
             SetControlEnabled(GetRadioButtonTypedBuild(Me), True)
             SetControlEnabled(GetTextBoxBuild(Me), True)
@@ -159,7 +159,7 @@ Partial Public Class Form1
 
                 If startAnswer = DialogResult.Cancel Then
                 ElseIf startAnswer = DialogResult.OK Then
-                    InvokeFormActionOne(Me)
+                    InvokeUpdateControlStates(Me)
                 End If
 
                 ' The controls are enabled whether the start prompt was accepted or cancelled.
@@ -173,10 +173,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub OnRefreshTick(sender As Object, e As EventArgs) Handles RefreshTimer.Tick
-        InvokeFormActionD(Me)
-        InvokeFormActionE(Me)
-        InvokeFormActionC(Me)
-        InvokeFormActionB(Me)
+        InvokeScanWindowHierarchy(Me)
+        InvokeHideAdWindows(Me)
+        InvokeProcessAdWindows(Me)
+        InvokeUpdateWindowText(Me)
     End Sub
 
     ''' <summary>

@@ -20,11 +20,11 @@ Partial Public Class Form1
         Return DirectCast(timer, System.Windows.Forms.Timer).Enabled
     End Function
 
-    Friend Shared Sub InvokeFormActionA(form As Object)
+    Friend Shared Sub InvokeRefreshButtonStates(form As Object)
         DirectCast(form, Form1).RefreshButtonStates()
     End Sub
 
-    Friend Shared Sub InvokeFormActionOne(form As Object)
+    Friend Shared Sub InvokeUpdateControlStates(form As Object)
         DirectCast(form, Form1).UpdateControlStates()
     End Sub
 
@@ -48,19 +48,19 @@ Partial Public Class Form1
         Return Process.Start(CStr(fileName))
     End Function
 
-    Friend Shared Sub InvokeFormActionB(form As Object)
+    Friend Shared Sub InvokeUpdateWindowText(form As Object)
         DirectCast(form, Form1).UpdateWindowText()
     End Sub
 
-    Friend Shared Sub InvokeFormActionC(form As Object)
+    Friend Shared Sub InvokeProcessAdWindows(form As Object)
         DirectCast(form, Form1).ProcessAdWindows()
     End Sub
 
-    Friend Shared Sub InvokeFormActionD(form As Object)
+    Friend Shared Sub InvokeScanWindowHierarchy(form As Object)
         DirectCast(form, Form1).ScanWindowHierarchy()
     End Sub
 
-    Friend Shared Sub InvokeFormActionE(form As Object)
+    Friend Shared Sub InvokeHideAdWindows(form As Object)
         DirectCast(form, Form1).HideAdWindows()
     End Sub
 
